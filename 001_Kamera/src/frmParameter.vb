@@ -1,0 +1,43 @@
+Public Class frmParameter
+
+    Private Sub frmParameter_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Try
+            ' Fill loads the parameter table; if it throws, TopMost is never set.
+            modTableadapter.ParameterTA.Fill(modTableadapter.ParameterDT)
+            Me.TopMost = True
+        Catch ex As Exception
+            MsgBox(ex.Message())
+        End Try
+
+
+    End Sub
+
+    Private Sub ButSpeichern_Click(sender As Object, e As EventArgs) Handles ButSpeichern.Click
+        Try
+            modDaten.Aktiv = CheckBoxAktiv.Checked
+            modDaten.Ascii = TxtASCII.Text
+            modDaten.Ausgabe = TxtAusgabe.Text
+            ' The checkbox decides whether the main screen's refresh timer runs.
+            Select Case modDaten.Aktiv
+                Case False
+
+                    frmKamera.Timer1.Stop()
+                Case True
+                    frmKamera.Timer1.Start()
+
+            End Select
+
+            ' EndEdit commits the pending edit first, so Update writes it.
+            modTableadapter.ParameterBS.EndEdit()
+            modTableadapter.ParameterTA.Update(modTableadapter.ParameterDT)
+        Catch ex As Exception
+            MsgBox(ex.Message())
+        End Try
+
+
+    End Sub
+
+
+
+
+End Class
