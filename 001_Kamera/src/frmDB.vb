@@ -26,7 +26,7 @@ Public Class frmDB
             TopMost = True
             modTableadapter.BeschriftungTA.Fill(modTableadapter.BeschriftungDT)
             modTableadapter.KameraTA.Fill(modTableadapter.KameraDT)
-            DGV.DataSource = modTableadapter.KameraDT
+            DGV.DataSource = modTableadapter.KameraBS
             TopMost = True
             ' Called last so the captions come from the freshly filled BeschriftungDT.
             Sprachwechsel()
@@ -55,7 +55,8 @@ Public Class frmDB
             IsOpen = True
             modTableadapter.BeschriftungTA.Fill(modTableadapter.BeschriftungDT)
             modTableadapter.KameraTA.Fill(modTableadapter.KameraDT)
-            DGV.DataSource = modTableadapter.KameraDT
+            modTableadapter.KameraBS.DataSource = modTableadapter.KameraDT
+            DGV.DataSource = modTableadapter.KameraBS
             ' Every column is hidden first; the ten DGVFormat calls below pass the display order 0
             ' to 9.
             For i = 0 To DGV.Columns.Count - 1

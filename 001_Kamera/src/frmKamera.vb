@@ -489,7 +489,10 @@ Public Class frmKamera
             request = WebRequest.Create(path)
             Dim response As HttpWebResponse = request.GetResponse
             Dim newImage As Image = Image.FromStream(response.GetResponseStream)
-            newImage.Save(dateiname, ImageFormat.Jpeg)
+            ' Saved through a stream, so the file name goes through managed file access.
+            Using datei As IO.Stream = IO.File.Create(dateiname)
+                newImage.Save(datei, ImageFormat.Jpeg)
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -4,6 +4,10 @@ Public Class frmParameter
         Try
             ' Fill loads the parameter table; if it throws, TopMost is never set.
             modTableadapter.ParameterTA.Fill(modTableadapter.ParameterDT)
+            modTableadapter.ParameterBS.DataSource = modTableadapter.ParameterDT
+            TxtASCII.DataBindings.Add("Text", modTableadapter.ParameterBS, "Ascii", True, DataSourceUpdateMode.OnPropertyChanged)
+            TxtAusgabe.DataBindings.Add("Text", modTableadapter.ParameterBS, "Ausgabe", True, DataSourceUpdateMode.OnPropertyChanged)
+            CheckBoxAktiv.DataBindings.Add("Checked", modTableadapter.ParameterBS, "Aktiv", True, DataSourceUpdateMode.OnPropertyChanged)
             Me.TopMost = True
         Catch ex As Exception
             MsgBox(ex.Message())

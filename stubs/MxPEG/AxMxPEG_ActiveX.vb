@@ -23,7 +23,7 @@ Namespace AxMXPEG_ACTIVEXLib
         End Property
 
         Public Sub New()
-            BackColor = Color.DimGray
+            BackColor = Color.Black
             ForeColor = Color.White
         End Sub
 

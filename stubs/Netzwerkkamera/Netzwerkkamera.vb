@@ -4,7 +4,7 @@
 Imports System.Drawing.Imaging
 Imports System.Net
 
-Module Netzwerkkamera
+Public Module Netzwerkkamera
 
     Sub Main(args As String())
         Dim listener As New HttpListener

@@ -1,0 +1,41 @@
+Imports Xunit
+Imports Kamera
+
+Public Class StartTests
+
+    <Fact>
+    Sub Start_zeigt_Sprache_Fenster_und_eine_Kachel_je_aktiver_Kamera()
+        AufUIThread(Sub()
+                        Vorbereiten("INSERT INTO Kamera (Monitor, Nummer, Aktiv, Anzeigen, IP, Beschreibung, Framerate, x, y, Breite) VALUES (2, 5, 1, 1, '127.0.0.1:8085', 'Hof', 10, 100, 20, 300);")
+                        Dim f As frmKamera = Starten()
+                        Assert.Equal("Kamera", f.Text)
+                        Assert.Equal("Kameraeinstellungen", f.Daten.Text)
+                        Assert.Equal(New Rectangle(0, 0, 1280, 720), f.Bounds)
+                        Assert.Equal(Color.DimGray, f.BackColor)
+                        Assert.False(f.TopMost)
+                        Dim alle = Kacheln(f)
+                        Assert.Equal({1, 2, 3, 5}, alle.Select(Function(k) k.Nr))
+                        Assert.Equal(New Point(10, 10 + f.MS.Height), alle(0).Location)
+                        ' Monitor 2 beginnt rechts von Monitor 1 (1280 Pixel breit).
+                        Assert.Equal(New Point(1280 + 100, 20 + f.MS.Height), alle(3).Location)
+                        Assert.Equal("127.0.0.1:8081", alle(0).Bild.IP)
+                        Assert.Equal(Color.Red, Beschriftung(alle(2)).BackColor)
+                        Assert.Null(alle(2).Bild)
+                        ' Nicht freigeschaltet: kein Parameter-Menü, kein Befehlsdatei-Timer.
+                        Assert.False(f.Parameter.Visible)
+                        Assert.False(f.Timer1.Enabled)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Sub Nicht_verschiebbares_Fenster_springt_zurueck()
+        AufUIThread(Sub()
+                        Vorbereiten()
+                        Dim f As frmKamera = Starten()
+                        f.Location = New Point(200, 100)
+                        Application.DoEvents()
+                        Assert.Equal(New Rectangle(0, 0, 1280, 720), f.Bounds)
+                    End Sub)
+    End Sub
+
+End Class
