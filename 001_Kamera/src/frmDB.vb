@@ -18,6 +18,9 @@ Public Class frmDB
             ' Pushes the pending edit of the current row into KameraDT; without it the last
             ' changed cell would not be part of the Update.
             modTableadapter.KameraBS.EndEdit()
+            ' The grid sees the table only once it is refilled; under Mono it would otherwise step onto
+            ' its new-row line while the table is empty and add an empty row to KameraDT.
+            modTableadapter.KameraBS.RaiseListChangedEvents = False
             modTableadapter.KameraTA.Update(modTableadapter.KameraDT)    'Tabelle entspricht Daten im Form
             modTableadapter.KameraTA.Fill(modTableadapter.KameraDT) '<- diese Zeile muss mit dabei sein, sonst
             'Tabelle nicht auf den neuesten Stand gebracht
@@ -26,6 +29,8 @@ Public Class frmDB
             TopMost = True
             modTableadapter.BeschriftungTA.Fill(modTableadapter.BeschriftungDT)
             modTableadapter.KameraTA.Fill(modTableadapter.KameraDT)
+            modTableadapter.KameraBS.RaiseListChangedEvents = True
+            modTableadapter.KameraBS.ResetBindings(False)
             DGV.DataSource = modTableadapter.KameraBS
             TopMost = True
             ' Called last so the captions come from the freshly filled BeschriftungDT.

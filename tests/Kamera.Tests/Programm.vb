@@ -52,6 +52,15 @@ Friend Module Programm
         modDaten.Kameras.Clear()
     End Sub
 
+    ''' <summary>Schließt alle Fenster und startet frmKamera neu aus denselben Dateien.</summary>
+    Function NeuStarten() As frmKamera
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Dispose()
+        Next
+        modDaten.Kameras.Clear()
+        Return Starten()
+    End Function
+
     Function Starten() As frmKamera
         Dim f As frmKamera = Global.Kamera.My.MyProject.Forms.frmKamera
         f.Show()
@@ -68,8 +77,8 @@ Friend Module Programm
     End Function
 
     ''' <summary>Ein Klick, wie ihn Windows Forms an das Steuerelement gibt.</summary>
-    Sub Klicken(c As Control, Optional ereignis As String = "OnClick")
-        GetType(Control).GetMethod(ereignis, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    Sub Klicken(c As Control, Optional ereignis As String = "OnClick", Optional args As EventArgs = Nothing)
+        GetType(Control).GetMethod(ereignis, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {If(args, EventArgs.Empty)})
         Application.DoEvents()
     End Sub
 
@@ -80,6 +89,13 @@ Friend Module Programm
             Thread.Sleep(50)
         Loop
         Return bedingung()
+    End Function
+
+    Function Abfrage(sql As String) As Object
+        Using con As New SqliteConnection("Data Source=" & Pfad("kamera.mdb"))
+            con.Open()
+            Return New SqliteCommand(sql, con).ExecuteScalar()
+        End Using
     End Function
 
     Function Pfad(name As String) As String

@@ -1,0 +1,37 @@
+Imports Xunit
+Imports Kamera
+
+Public Class DatenTests
+
+    <Fact>
+    Sub Kameradaten_zeigen_bearbeiten_speichern_und_schliessen()
+        AufUIThread(Sub()
+                        Vorbereiten()
+                        Dim f As frmKamera = Starten()
+                        f.Daten.PerformClick()
+                        Dim db As frmDB = Application.OpenForms.OfType(Of frmDB).Single()
+                        ' Alle Kameras, auch die nicht aktive, mit zehn sichtbaren Spalten.
+                        Assert.Equal(4, db.DGV.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                        Assert.Equal(10, db.DGV.Columns.Cast(Of DataGridViewColumn).Count(Function(c) c.Visible))
+                        ' Eine einzelne Zelle, sofort gespeichert.
+                        db.DGV.CurrentCell = db.DGV.Rows(1).Cells("Beschreibung")
+                        db.DGV.CurrentCell.Value = "Halle Nord"
+                        db.ButSpeichern.PerformClick()
+                        Assert.Equal("Halle Nord", Abfrage("SELECT Beschreibung FROM Kamera WHERE Nummer = 2"))
+                        Assert.Equal("Halle Nord 127.0.0.1:8082", Beschriftung(Kacheln(f)(1)).Text)
+                        ' Aktiv aus: die Kachel verschwindet.
+                        db.DGV.CurrentCell = db.DGV.Rows(0).Cells("Aktiv")
+                        db.DGV.CurrentCell.Value = False
+                        db.ButSpeichern.PerformClick()
+                        Assert.Equal({2, 3}, Kacheln(f).Select(Function(k) k.Nr))
+                        Assert.Equal(4, db.DGV.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                        db.ButExit.PerformClick()
+                        Assert.True(db.IsDisposed)
+                        f.Daten.PerformClick()
+                        db = Application.OpenForms.OfType(Of frmDB).Single()
+                        Klicken(db, "OnKeyDown", New KeyEventArgs(Keys.Escape))
+                        Assert.True(db.IsDisposed)
+                    End Sub)
+    End Sub
+
+End Class
