@@ -34,4 +34,19 @@ Public Class DatenTests
                     End Sub)
     End Sub
 
+    <Fact>
+    Sub Update_schreibt_neue_und_geloeschte_Zeilen()
+        AufUIThread(Sub()
+                        Vorbereiten()
+                        Starten()
+                        Dim werte As Object() = KameraDT.Rows(1).ItemArray
+                        werte(0) = Nothing
+                        KameraDT.Rows.Add(werte)("Nummer") = 9
+                        KameraDT.Rows(0).Delete()
+                        KameraTA.Update(KameraDT)
+                        KameraTA.Fill(KameraDT)
+                        Assert.Equal({2, 3, 4, 9}, KameraDT.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("Nummer"))))
+                    End Sub)
+    End Sub
+
 End Class

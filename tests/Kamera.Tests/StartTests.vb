@@ -1,5 +1,6 @@
 Imports Xunit
 Imports Kamera
+Imports System.Xml.Linq
 
 Public Class StartTests
 
@@ -28,14 +29,27 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Sub Nicht_verschiebbares_Fenster_springt_zurueck()
+    Sub Fensterregeln_aus_stammdaten()
         AufUIThread(Sub()
                         Vorbereiten()
                         Dim f As frmKamera = Starten()
+                        ' Weder volle Größe noch verschiebbar: zurück an die eingestellte Stelle.
                         f.Location = New Point(200, 100)
-                        Application.DoEvents()
                         Assert.Equal(New Rectangle(0, 0, 1280, 720), f.Bounds)
+                        Stammdaten("Verschiebbar", "True")
+                        f = NeuStarten()
+                        f.Location = New Point(200, 100)
+                        Assert.Equal(New Point(200, 100), f.Location)
+                        ' Volle Größe: beide Monitore nebeneinander in der Höhe von Monitor 1.
+                        Stammdaten("MaxBildschirmgröße", "True")
+                        Assert.Equal(New Rectangle(0, 0, 1280 + 1024, 720), NeuStarten().Bounds)
                     End Sub)
+    End Sub
+
+    Private Shared Sub Stammdaten(element As String, wert As String)
+        Dim doc As XDocument = XDocument.Load(Pfad("stammdaten.xml"))
+        doc.Root.Element(element).Value = wert
+        doc.Save(Pfad("stammdaten.xml"))
     End Sub
 
 End Class
