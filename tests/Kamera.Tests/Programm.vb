@@ -22,9 +22,7 @@ Friend Module Programm
                                 Catch ex As Exception
                                     fehler = ex
                                 Finally
-                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                        f.Dispose()
-                                    Next
+                                    AlleSchliessen()
                                 End Try
                             End Sub)
         t.SetApartmentState(ApartmentState.STA)
@@ -54,12 +52,16 @@ Friend Module Programm
 
     ''' <summary>Schließt alle Fenster und startet frmKamera neu aus denselben Dateien.</summary>
     Function NeuStarten() As frmKamera
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            f.Dispose()
-        Next
+        AlleSchliessen()
         modDaten.Kameras.Clear()
         Return Starten()
     End Function
+
+    Sub AlleSchliessen()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Dispose()
+        Next
+    End Sub
 
     Function Starten() As frmKamera
         Dim f As frmKamera = Global.Kamera.My.MyProject.Forms.frmKamera
