@@ -41,6 +41,18 @@ Public Class frmDB
     End Sub
 
     ''' <summary>
+    ''' Commits the edited row to KameraDT when a cell is left. A camera typed into the new-row line
+    ''' is otherwise still pending when Mono's grid moves on to the next new-row line, which drops it.
+    ''' </summary>
+    Private Sub DGV_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DGV.CellEndEdit
+        Try
+            modTableadapter.KameraBS.EndEdit()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' KeyPreview is set in the designer, so Escape reaches this handler even while a grid cell has
     ''' focus.
     ''' </summary>
@@ -100,6 +112,7 @@ Public Class frmDB
             ' The caption for Breite comes from the label column dgvBreite. Aktiv, x and y keep
             ' the captions set in frmDB_Load.
             DGV.Columns("Breite").HeaderText = modTableadapter.BeschriftungDT.Rows(modDaten.Sprachindex)("dgvBreite")
+            DGV.Invalidate()    'Mono's grid does not repaint its header row when a HeaderText changes
 
             'modDaten hinzugefügt, da ansonsten nicht die richtige Namespace aufgerufen wurde
             '1 --> Deutsch

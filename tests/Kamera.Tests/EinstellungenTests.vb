@@ -32,7 +32,10 @@ Public Class EinstellungenTests
                         f.Einstellungen.PerformClick()
                         Dim db As frmDB = Application.OpenForms.OfType(Of frmDB).Single()
                         Dim cfg As frmConfig = Application.OpenForms.OfType(Of frmConfig).Single()
+                        Dim neuGezeichnet As Boolean
+                        AddHandler db.DGV.Invalidated, Sub() neuGezeichnet = True
                         f.Englisch.PerformClick()
+                        Assert.True(neuGezeichnet)  'die neuen Spaltenköpfe erscheinen sofort
                         Assert.Equal({"Camera", "Exit", "Camera settings", "Program settings", "Language", "German"},
                                      {f.Text, f.Beenden.Text, f.Daten.Text, f.Einstellungen.Text, f.Spracheitem.Text, f.Deutsch.Text})
                         Assert.Equal({"Description", "Width"}, {db.DGV.Columns("Beschreibung").HeaderText, db.DGV.Columns("Breite").HeaderText})
