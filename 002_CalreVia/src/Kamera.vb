@@ -200,7 +200,7 @@ Public Class Kamera
       Try
 
          e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
-         Dim r As Rectangle = e.ClipRectangle
+         Dim r As Rectangle = e.CellBounds
 
          Dim p As New Pen(BorderColor, 2)
          p.Alignment = PenAlignment.Center
@@ -216,6 +216,7 @@ Public Class Kamera
          End If
 
          e.Graphics.DrawRectangle(p, r)
+         p.Dispose()
       Catch ex As Exception
          MsgBox(ex.Message)
       End Try
@@ -283,11 +284,12 @@ Public Class Kamera
          Select Case Aktiv
             Case False
                LblBez.BackColor = Color.Red
-               ' The stream is taken out of the layout before its IP is cleared and the reference
-               ' dropped; LblClick is only raised when switching off.
+               ' The stream is taken out of the layout before its IP is cleared, the control
+               ' disposed and the reference dropped; LblClick is only raised when switching off.
                TLP.Controls.Remove(Bild)
                Bild.IP = Nothing
                Bild.Refresh()
+               Bild.Dispose()
                Bild = Nothing
 
                RaiseEvent LblClick(Nr)

@@ -79,13 +79,14 @@ Public Class KachelTests
                                          Application.DoEvents()
                                          Dim bmp As New Bitmap(cam.Width, cam.Height)
                                          Graphics.FromImage(bmp).CopyFromScreen(cam.PointToScreen(Point.Empty), Point.Empty, bmp.Size)
-                                         Return bmp.GetPixel(0, cam.Height \ 2).ToArgb()
+                                         ' Außenrahmen und die Grenze zwischen Hardcopy und Beschriftung.
+                                         Return {bmp.GetPixel(0, cam.Height \ 2).ToArgb(), bmp.GetPixel(cam.Width \ 5, 8).ToArgb()}
                                      End Function
-                        Assert.Equal(Color.Black.ToArgb(), rahmen())
+                        Assert.Equal({Color.Black.ToArgb(), Color.Black.ToArgb()}, rahmen())
                         cam.Markieren(True)
-                        Assert.Equal(Color.Red.ToArgb(), rahmen())
+                        Assert.Equal({Color.Red.ToArgb(), Color.Red.ToArgb()}, rahmen())
                         cam.Markieren(False)
-                        Assert.Equal(Color.Black.ToArgb(), rahmen())
+                        Assert.Equal({Color.Black.ToArgb(), Color.Black.ToArgb()}, rahmen())
                     End Sub)
     End Sub
 
