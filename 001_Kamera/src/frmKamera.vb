@@ -125,19 +125,13 @@ Public Class frmKamera
                 cam.Set_Parameter(kv.Value.Nummer, kv.Value.IP, kv.Value.Beschreibung, kv.Value.Framerate, kv.Value.Breite, kv.Value.Anzeigen, kv.Value.IP2, kv.Value.Beschreibung2, kv.Value.Framerate2)
                 cam.Cam_erzeugen()
 
-                ' The offset is the sum of the widths of the monitors to the left. With widths
-                ' 1920 and 1280, monitor 3 gives d = 3200, so x = 100 lands at 3300.
-                Select Case kv.Value.Monitor
-                    Case 1
-                        d = 0
-                    Case 2
-                        d = Monitore(0).Width
-                    Case 3
-                        d = Monitore(0).Width + Monitore(1).Width
-                    Case 4
-                        d = Monitore(0).Width + Monitore(1).Width + Monitore(2).Width
-
-                End Select
+                ' The offset is the sum of the widths of the monitors to the left that exist. With
+                ' widths 1920 and 1280, monitor 3 gives d = 3200, so x = 100 lands at 3300; a
+                ' monitor number below 2 gives 0.
+                d = 0
+                For m As Integer = 0 To Math.Min(kv.Value.Monitor - 1, Monitore.Count) - 1
+                    d += Monitore(m).Width
+                Next
                 ' MS.Height pushes every camera below the menu strip.
                 cam.Location = New Point(kv.Value.x + d, kv.Value.y + MS.Height)
 
@@ -482,16 +476,18 @@ Public Class frmKamera
 
             Dim request As HttpWebRequest
             Dim path As String
-            ' The query string passes the size, quality and caption text to the camera's image
-            ' CGI.
-            path = "http://" & ip & "/cgi-bin/image.jpg?size=640x480&quality=80&date=5&print=" & text
+            ' The query string passes the size, quality and the escaped caption text to the
+            ' camera's image CGI.
+            path = "http://" & ip & "/cgi-bin/image.jpg?size=640x480&quality=80&date=5&print=" & Uri.EscapeDataString(text)
 
             request = WebRequest.Create(path)
-            Dim response As HttpWebResponse = request.GetResponse
-            Dim newImage As Image = Image.FromStream(response.GetResponseStream)
-            ' Saved through a stream, so the file name goes through managed file access.
-            Using datei As IO.Stream = IO.File.Create(dateiname)
-                newImage.Save(datei, ImageFormat.Jpeg)
+            Using response As HttpWebResponse = request.GetResponse
+                Using newImage As Image = Image.FromStream(response.GetResponseStream)
+                    ' Saved through a stream, so the file name goes through managed file access.
+                    Using datei As IO.Stream = IO.File.Create(dateiname)
+                        newImage.Save(datei, ImageFormat.Jpeg)
+                    End Using
+                End Using
             End Using
 
         Catch ex As Exception

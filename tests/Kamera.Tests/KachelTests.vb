@@ -54,13 +54,20 @@ Public Class KachelTests
     <Fact>
     Sub Klick_auf_Stream_oeffnet_Vergroesserung_auf_dessen_Monitor()
         AufUIThread(Sub()
-                        Vorbereiten("UPDATE Kamera SET Monitor = 2 WHERE Nummer = 2;")
-                        Klicken(Kacheln(Starten())(1).Bild, "OnMouseCaptureChanged")
+                        Vorbereiten("UPDATE Kamera SET Monitor = 2 WHERE Nummer = 2; UPDATE Kamera SET Monitor = 0 WHERE Nummer = 1;")
+                        Dim alle = Kacheln(Starten())
+                        Klicken(alle(1).Bild, "OnMouseCaptureChanged")
                         Dim groß As frmGroß = Application.OpenForms.OfType(Of frmGroß).Single()
                         Dim breite As Integer = CInt(1024 * 0.7)
-                        Assert.Equal(breite, groß.Width)
-                        Assert.Equal(CInt((1024 - breite) / 2), groß.Left)
+                        Assert.Equal(New Size(breite, Kacheln(groß)(0).Height), groß.ClientSize)
+                        Assert.Equal(breite, Kacheln(groß)(0).Width)
+                        Assert.Equal(CInt((1024 - groß.Width) / 2), groß.Left)
                         Assert.Equal("127.0.0.1:8082", Kacheln(groß)(0).Bild.IP)
+                        ' Monitor 0 gibt es nicht: die Vergrößerung nimmt Monitor 1.
+                        groß.Dispose()
+                        Klicken(alle(0).Bild, "OnMouseCaptureChanged")
+                        groß = Application.OpenForms.OfType(Of frmGroß).Single()
+                        Assert.Equal(CInt(1280 * 0.7), Kacheln(groß)(0).Width)
                     End Sub)
     End Sub
 
