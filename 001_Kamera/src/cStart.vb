@@ -9,5 +9,5 @@ Public Class cStart
     Public Property y As Integer
     Public Property Breite As Integer
     Public Property Höhe As Integer
-    Public Property Backckolor As Color
+    Public Property Backcolor As Color
 End Class

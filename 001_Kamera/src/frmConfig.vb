@@ -7,7 +7,7 @@ Public Class frmConfig
             CheckBoxMaxBSGröße.Checked = Start.MaxBSGröße
             CheckBoxVordergrund.Checked = Start.Vordergrund
             CheckBoxVerschiebbar.Checked = Start.Verschiebbar
-            TxtBackcolor.Text = Start.Backckolor.Name
+            TxtBackcolor.Text = Start.Backcolor.Name
             TxtX.Text = Start.x
             TxtY.Text = Start.y
             TxtBreite.Text = Start.Breite
@@ -29,7 +29,7 @@ Public Class frmConfig
             Start.MaxBSGröße = CheckBoxMaxBSGröße.Checked
             Start.Vordergrund = CheckBoxVordergrund.Checked
             Start.Verschiebbar = CheckBoxVerschiebbar.Checked
-            Start.Backckolor = Color.FromName(TxtBackcolor.Text)
+            Start.Backcolor = Color.FromName(TxtBackcolor.Text)
             Start.x = TxtX.Text
             Start.y = TxtY.Text
             Start.Breite = TxtBreite.Text
@@ -59,7 +59,7 @@ Public Class frmConfig
                 w.WriteElementString("Sprache", Sprache)
                 w.WriteElementString("MaxBildschirmgröße", Start.MaxBSGröße.ToString)
                 w.WriteElementString("Vordergrund", Start.Vordergrund.ToString)
-                w.WriteElementString("Backcolor", Start.Backckolor.Name)
+                w.WriteElementString("Backcolor", Start.Backcolor.Name)
                 w.WriteElementString("Verschiebbar", Start.Verschiebbar.ToString)
                 w.WriteStartElement("Startposition")
                 w.WriteElementString("x", Start.x.ToString)

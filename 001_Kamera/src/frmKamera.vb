@@ -64,7 +64,7 @@ Public Class frmKamera
             ' Sprachwechsel must run after Read_XML has set Sprachindex.
             Sprachwechsel()
             Kameras_erstellen()
-            Me.BackColor = Start.Backckolor
+            Me.BackColor = Start.Backcolor
 
 
 
@@ -229,7 +229,7 @@ Public Class frmKamera
             start.Vordergrund = CType(node.InnerText, Boolean)
 
             node = RootNode.SelectSingleNode("Backcolor")
-            Start.Backckolor = Color.FromName(node.InnerText)
+            Start.Backcolor = Color.FromName(node.InnerText)
 
             node = RootNode.SelectSingleNode("Verschiebbar")
             Start.Verschiebbar = CType(node.InnerText, Boolean)
