@@ -6,7 +6,7 @@ Public Class frmGroß
 
             Me.Show()
             TopMost = True                                   'Form auf oberste Ebene
-            Dim kam As CalreVia.Kamera = CType(New CalreVia.Kamera, CalreVia.Kamera)
+            Dim kam As New CalreVia.Kamera
             Dim Breite As Integer
             ' A monitor number outside the existing monitors takes the nearest one.
             Monitorindex = Math.Max(1, Math.Min(modDaten.Kameras(index).Monitor, modDaten.Monitore.Count))              'Index merken

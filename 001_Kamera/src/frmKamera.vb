@@ -205,8 +205,6 @@ Public Class frmKamera
 
     Private Sub Read_XML()
         Try
-            Dim MaxBSGröße As Boolean = True
-
             Dim strPath As String
             Dim doc As Xml.XmlDocument = New Xml.XmlDocument
             Dim childs As Xml.XmlNode
@@ -257,7 +255,7 @@ Public Class frmKamera
             Select Case Start.MaxBSGröße
                 Case False
                     Me.SetBounds(Start.x, Start.y, Start.Breite, Start.Höhe)
-                Case MaxBSGröße
+                Case True
                     Select Case Monitore.Count
                         Case 1
                             Me.SetBounds(0, 0, Monitore(0).Width, Monitore(0).Height)
@@ -302,7 +300,6 @@ Public Class frmKamera
 
     Private Sub frmKamera_LocationChanged(sender As Object, e As EventArgs) Handles MyBase.LocationChanged
         Try
-            Dim MaxBSGröße As Boolean = True
             ' Skipped until start_sub has created Start.
             If IsNothing(Start) = False Then
 
@@ -317,7 +314,7 @@ Public Class frmKamera
                             Case True
                         End Select
 
-                    Case MaxBSGröße
+                    Case True
                         Select Case Monitore.Count
                             Case 1
                                 Me.SetBounds(0, 0, Monitore(0).Width, Monitore(0).Height)
@@ -545,7 +542,6 @@ Public Class frmKamera
 
             Dim ka As cKamera
             ka = Kameras(nr)
-            Dim timeout As Integer = 5
 
             ' The file name is the camera's Beschreibung followed by ddMMyyyy-HHmmss.
             Bild_speichern(ka.IP, ka.Beschreibung, Application.StartupPath & "\Bilder\" & ka.Beschreibung & Now.Day.ToString("00") & Now.Month.ToString("00") & Now.Year.ToString() & "-" & Now.Hour.ToString("00") & Now.Minute.ToString("00") & Now.Second.ToString("00") & ".jpg")

@@ -29,7 +29,6 @@ Module modTableadapter
     ''' </summary>
     Friend Sub DGVFormat(ByVal DGV As DataGridView, ByVal cBez As String, ByVal iDisplayIndex As Integer, ByVal Cellstyle As DataGridViewContentAlignment, ByVal cHeader As String, ByVal breite As Integer)
         'Formatiert alle im DataGridView sichtbaren Knoten
-        Dim i As Integer
         Try
             With DGV.Columns
                 'Bezeichnung
@@ -41,8 +40,7 @@ Module modTableadapter
                 'Cellstyle
                 .Item(cBez).DefaultCellStyle.Alignment = Cellstyle
                 'Breite
-                i = CInt(breite / 100 * DGV.Width)
-                .Item(cBez).Width = i
+                .Item(cBez).Width = CInt(breite / 100 * DGV.Width)
             End With
         Catch ex As Exception
             ' An error, such as an unknown column name, only shows a message, and the remaining

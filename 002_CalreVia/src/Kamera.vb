@@ -208,10 +208,10 @@ Public Class Kamera
          p.DashStyle = System.Drawing.Drawing2D.DashStyle.Solid
          ' The last row and column are shrunk by one pixel so their right and bottom frame edges
          ' stay inside the panel.
-         If CInt(e.Row) = CInt(TLP.RowCount - 1) Then
+         If e.Row = TLP.RowCount - 1 Then
             r.Height = r.Height - 1
          End If
-         If CInt(e.Column) = CInt(TLP.ColumnCount - 1) Then
+         If e.Column = TLP.ColumnCount - 1 Then
             r.Width = r.Width - 1
          End If
 
