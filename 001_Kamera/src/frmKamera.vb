@@ -224,7 +224,7 @@ Public Class frmKamera
             Start.MaxBSGröße = node.InnerText
 
             node = RootNode.SelectSingleNode("Vordergrund")
-            start.Vordergrund = CType(node.InnerText, Boolean)
+            Start.Vordergrund = CType(node.InnerText, Boolean)
 
             node = RootNode.SelectSingleNode("Backcolor")
             Start.Backcolor = Color.FromName(node.InnerText)

@@ -5,7 +5,7 @@ Module modDaten
 
     Public Monitore As New List(Of cMonitor)
     Public Start As cStart
-    Public verschiebbar As Boolean
+    Public Verschiebbar As Boolean
     Public Kameras As New Dictionary(Of Integer, cKamera)
     Public Sprache As String
     Public Sprachindex As Integer
