@@ -21,7 +21,7 @@ Public Class frmParameter
             modDaten.Aktiv = CheckBoxAktiv.Checked
             modDaten.Ascii = TxtASCII.Text
             modDaten.Ausgabe = TxtAusgabe.Text
-            ' The checkbox decides whether the main screen's refresh timer runs.
+            ' The checkbox decides whether the main window's command-file timer runs.
             Select Case modDaten.Aktiv
                 Case False
 
